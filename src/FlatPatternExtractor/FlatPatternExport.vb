@@ -12,10 +12,13 @@ Namespace FlatPatternExtractor
 		Public nb_dxf As Integer
 		''' <summary>Parts of this run that failed; each has a line in the error log.</summary>
 		Public nb_err As Integer
+		' The error log of this run, as cleanlog was given it.
+		Private m_logfile As String
 
 		''' <summary>Empties the error log and the error count for a new run.</summary>
 		Public Sub cleanlog(ByVal logfile As String)
 			nb_err = 0
+			m_logfile = logfile
 			' Where the folder doesn't exist there is no log to clear.
 			On Error Resume Next
 			My.Computer.FileSystem.WriteAllText(logfile, "", False)
@@ -46,7 +49,7 @@ Namespace FlatPatternExtractor
 						nb_dxf += 1
 					Catch ex As Exception
 						nb_err += 1
-						My.Computer.FileSystem.WriteAllText((folder & "\Batch_FlatPattern Extractor_error.txt").Replace("\\", "\"), oPart.FullFileName & ": " & ex.Message & vbCrLf, True)
+						My.Computer.FileSystem.WriteAllText(m_logfile, oPart.FullFileName & ": " & ex.Message & vbCrLf, True)
 					End Try
 				End If
 			Next
