@@ -45,7 +45,7 @@ Namespace FlatPatternExtractor
 					Dim name As String = System.IO.Path.GetFileNameWithoutExtension(oPart.FullFileName)
 					Try
 						If Not oPart.ComponentDefinition.HasFlatPattern Then oPart.ComponentDefinition.Unfold()
-						oPart.ComponentDefinition.DataIO.WriteDataToFile(My.Settings.sout, (folder & "\" & name & extension).Replace("\\", "\"))
+						oPart.ComponentDefinition.DataIO.WriteDataToFile(My.Settings.sout, folder.TrimEnd("\"c) & "\" & name & extension)
 						nb_dxf += 1
 					Catch ex As Exception
 						nb_err += 1

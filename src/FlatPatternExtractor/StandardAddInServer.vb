@@ -132,10 +132,10 @@ Namespace FlatPatternExtractor
 		Private Sub ButtonDef_ExtractDxf_OnExecute(ByVal Context As Inventor.NameValueMap) Handles ButtonDef_ExtractDxf.OnExecute
 			' nb_dxf is read after export_this_iam returns, so it is reset before each run.
 			nb_dxf = 0
-			' This gives the log path. Replace removes the doubled separator when the folder
-			' already ends in a backslash, so "C:\Out\" becomes "C:\Out\Batch_FlatPattern
-			' Extractor_error.txt". The log is cleaned even if the folder turns out not to exist.
-			cleanlog((My.Settings.Destination_folder & "\Batch_FlatPattern Extractor_error.txt").Replace("\\", "\"))
+			' This gives the log path. TrimEnd drops the folder's own final backslash, so "C:\Out\"
+			' becomes "C:\Out\Batch_FlatPattern Extractor_error.txt", and a network folder keeps
+			' its leading "\\". The log is cleaned even if the folder turns out not to exist.
+			cleanlog(My.Settings.Destination_folder.TrimEnd("\"c) & "\Batch_FlatPattern Extractor_error.txt")
 			If My.Computer.FileSystem.DirectoryExists(My.Settings.Destination_folder) = True Then
 
 				export_this_iam(m_inventorApplication.ActiveDocument, "", "", "", m_inventorApplication)
@@ -154,7 +154,7 @@ Namespace FlatPatternExtractor
 					Else
 						' The log is deleted only when 1 to 19 files were exported and no errors
 						' were counted.
-						My.Computer.FileSystem.DeleteFile((My.Settings.Destination_folder & "\Batch_FlatPattern Extractor_error.txt").Replace("\\", "\"))
+						My.Computer.FileSystem.DeleteFile(My.Settings.Destination_folder.TrimEnd("\"c) & "\Batch_FlatPattern Extractor_error.txt")
 					End If
 					MsgBox(msg, MsgBoxStyle.Information)
 				End If
