@@ -3,13 +3,14 @@ Namespace My
     Partial Friend NotInheritable Class MySettings
 
         ''' <summary>
-        ''' The layer lists are changed in place (Clear/Add). Assigning them again before a save
-        ''' marks them changed, so that the save writes them on every platform.
+        ''' Each value is assigned again before a save: the layer lists, changed in place
+        ''' (Clear/Add), are then marked changed, and a setting never read is written with its
+        ''' default instead of an empty value, so that the save writes them on every platform.
         ''' </summary>
         Private Sub MySettings_SettingsSaving(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
-            LayersNames = LayersNames
-            LayersValues = LayersValues
-            LayersStatus = LayersStatus
+            For Each value As System.Configuration.SettingsPropertyValue In PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
         End Sub
 
     End Class
