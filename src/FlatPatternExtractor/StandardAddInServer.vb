@@ -143,13 +143,13 @@ Namespace FlatPatternExtractor
 				' 20 is the free edition limit. At or above it only the limit message is shown,
 				' without the summary or error note.
 				If nb_dxf >= 20 Then
-					MsgBox("The maximum number of dxf/dwg files has been reached" & Chr(13) & Chr(10) & "If you need to extract more than 20 files, you can visit the Autodesk Application Store and upgrade for the Full Edition.", MsgBoxStyle.OkCancel, Title:="Flat Pattern Extractor - Free Edition")
+					MsgBox("The maximum number of dxf/dwg files has been reached" & vbCrLf & "If you need to extract more than 20 files, you can visit the Autodesk Application Store and upgrade for the Full Edition.", MsgBoxStyle.OkCancel, Title:="Flat Pattern Extractor - Free Edition")
 				ElseIf nb_dxf > 0 Then
 					Dim msg As String
-					msg = "The Flat Pattern Extractor extracted " & nb_dxf.ToString & " files" & Chr(13) & Chr(10) &
+					msg = "The Flat Pattern Extractor extracted " & nb_dxf.ToString & " files" & vbCrLf &
 						"to the following folder: " & My.Settings.Destination_folder
 					If nb_err > 0 Then
-						msg = msg & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
+						msg = msg & vbCrLf & vbCrLf &
 							"Some error occured while exporting files, see error log file in the export folder."
 					Else
 						' The log is deleted only when 1 to 19 files were exported and no errors
@@ -163,7 +163,7 @@ Namespace FlatPatternExtractor
 				End If
 
 			Else
-				MsgBox("The selected destination folder doesn't exist, " & Chr(13) & Chr(10) & "Use the option to specify a valid destination folder", MsgBoxStyle.Exclamation)
+				MsgBox("The selected destination folder doesn't exist, " & vbCrLf & "Use the option to specify a valid destination folder", MsgBoxStyle.Exclamation)
 			End If
 		End Sub
 
