@@ -145,8 +145,6 @@ Public Class OptionDialog
         Dim mystring As String = ""
         Dim separator As String
         Dim lt As Integer
-        Dim simsplin As Boolean
-        Dim tol As String
         ' If no case matches, the prefix stays empty and the string starts with the layer pairs.
         Select Case My.Settings.ExportFormatSelected
 
@@ -210,8 +208,7 @@ Public Class OptionDialog
             mystring = mystring.Replace("InvisibleLayers =&", "")
         End If
 
-        simsplin = My.Settings.SimplifySplines
-        If simsplin Then
+        If My.Settings.SimplifySplines Then
             mystring = mystring & "SimplifySplines=True&"
         Else
             mystring = mystring & "SimplifySplines=False&"
@@ -230,8 +227,7 @@ Public Class OptionDialog
             My.Settings.Save()
         End If
 
-        tol = My.Settings.SplineTolerance
-        mystring = mystring & "SplineTolerance=" & tol
+        mystring = mystring & "SplineTolerance=" & My.Settings.SplineTolerance
 
         build_Sout = mystring
 
